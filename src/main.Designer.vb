@@ -435,6 +435,7 @@ Partial Class main
         '
         'main
         '
+        Me.ClientSize = New System.Drawing.Size(240, 272)
         Me.Controls.Add(Me.TabControl1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
