@@ -36,7 +36,7 @@ Public Class JobsTests
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\International").SetValue("LCID", lcid)
     End Sub
 
-    Private Shared Function Mui_(ByVal name As String) As Object
+    Private Shared Function MuiValue(ByVal name As String) As Object
         Return Microsoft.Win32.Registry.LocalMachine.CreateSubKey("MUI").GetValue(name)
     End Function
 
@@ -47,7 +47,7 @@ Public Class JobsTests
     End Sub
 
     ' Answers the message boxes that open next, in turn, with the buttons of these texts, and records
-    ' what each of them said.
+    ' what each of them said (Mono's message box keeps its text in msgbox_text).
     Private Sub Answer(ByVal ParamArray buttons() As String)
         Dim pending As New Queue(Of String)(buttons)
         AddHandler timer.Tick,
@@ -67,7 +67,7 @@ Public Class JobsTests
         timer.Start()
     End Sub
 
-    Private Shared Function Text(ByVal path As String) As String
+    Private Shared Function Content(ByVal path As String) As String
         Return File.ReadAllText(path).Trim()
     End Function
 
@@ -76,8 +76,8 @@ Public Class JobsTests
         Open()
         Assert.Equal("CTCursors", form.Text)
         Assert.Equal({"Page 1", "Page 2"}, {form.TabPage1.Text, form.TabPage2.Text})
-        Assert.Equal(1, Mui_("Enable"))
-        Assert.Equal(1033, CInt(Mui_("SysLang")))
+        Assert.Equal(1, MuiValue("Enable"))
+        Assert.Equal(1033, CInt(MuiValue("SysLang")))
         Assert.Equal("0409", form.vLangCode)
         form.Dispose()
 
@@ -85,7 +85,7 @@ Public Class JobsTests
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("MUI").SetValue("SysLang", 3082)
         SetLcid(127)
         Open()
-        Assert.Equal(3082, CInt(Mui_("SysLang")))
+        Assert.Equal(3082, CInt(MuiValue("SysLang")))
         Assert.Equal("007F", form.vLangCode)
     End Sub
 
@@ -96,8 +96,8 @@ Public Class JobsTests
         form.B2.PerformClick()
         form.B3.PerformClick()
         Assert.Equal({"Cursor Installed", "Cursor Installed"}, messages)
-        Assert.Equal("placeholder for b3", Text(Mui))
-        Assert.Equal("placeholder for b2", Text(Backup))
+        Assert.Equal("placeholder for b3", Content(Mui))
+        Assert.Equal("placeholder for b2", Content(Backup))
         Assert.True(File.Exists(CTCursors.StartUpPath() + "CleanW.exe"))
     End Sub
 
@@ -108,7 +108,7 @@ Public Class JobsTests
         form.B3.PerformClick()
         form.B1.PerformClick()
         Assert.False(File.Exists(Mui))
-        Assert.Equal("placeholder for b3", Text(Backup))
+        Assert.Equal("placeholder for b3", Content(Backup))
 
         form.B1.PerformClick()
         Assert.Equal({"Cursor Installed", "Cursor UnInstalled", "You don't have any cursor installed"}, messages)
@@ -129,7 +129,7 @@ Public Class JobsTests
         Open()
         Answer("OK", "No")
         form.MenuItem5.PerformClick()
-        Assert.Equal(0, Mui_("Enable"))
+        Assert.Equal(0, MuiValue("Enable"))
         Assert.Equal("MUI disabled", messages(0))
         Assert.Equal(2, messages.Count)
     End Sub
@@ -158,7 +158,7 @@ Public Class JobsTests
                 Threading.Thread.Sleep(50)
             End While
             Threading.Thread.Sleep(100)
-            Assert.Equal(link.Value, Text(record))
+            Assert.Equal(link.Value, Content(record))
         Next
     End Sub
 
