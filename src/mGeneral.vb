@@ -70,13 +70,13 @@ ByVal fWinIni As Integer) As Integer
         Dim retval As Integer
         Dim nullstr As String
         ' The 128 spaces give the call room to write into, and their length is passed as the
-        ' buffer size; Trim then drops leftover padding at both ends.
+        ' buffer size; Trim then drops the terminator and leftover padding at both ends.
         sOEMInfo = Space$(128)
         nullstr = ""
         retval = SystemParametersInfo(SPI_GETOEMINFO, sOEMInfo.Length, sOEMInfo, 0)
         ' The module-level strOEM is set as well as the return value.
-        strOEM = sOEMInfo.Trim
-        fstrOEM = sOEMInfo.Trim
+        strOEM = sOEMInfo.Trim(" "c, ChrW(0))
+        fstrOEM = sOEMInfo.Trim(" "c, ChrW(0))
     End Function
 
     Public Function CTL_CODE(ByVal DeviceType As Integer, ByVal Func As Integer, _
@@ -115,6 +115,7 @@ ByVal fWinIni As Integer) As Integer
         ' If this key is absent, OpenSubKey returns Nothing and the next line throws.
         regInfo = Registry.ClassesRoot.OpenSubKey("CLSID\{42429690-ae04-11d0-a4f8-00aa00a749b9}")
         regValue = CStr(regInfo.GetValue("Default"))
+        regInfo.Close()
         ' Checks run in this order and the first match wins; all comparisons ignore case. Idioma
         ' changes only on a match.
         l = InStr(1, regValue, "Recognizer", CompareMethod.Text)
@@ -162,6 +163,7 @@ ByVal fWinIni As Integer) As Integer
         Dim l As Int32
         regInfo = Registry.ClassesRoot.OpenSubKey("CLSID\{42429690-ae04-11d0-a4f8-00aa00a749b9}")
         regValue = CStr(regInfo.GetValue("Default"))
+        regInfo.Close()
         l = InStr(1, regValue, "Recognizer", CompareMethod.Text)
         ' The application exits when the recognizer name lacks "Recognizer".
         If (l = 0) Then
@@ -210,7 +212,7 @@ ByVal fWinIni As Integer) As Integer
         OSVersion = String.Concat(T)
 
         ' Major 3: builds below 11171 give PPC2000. Major 4: minor 21 or higher gives WM2003SE,
-        ' otherwise WM2003. For any other major version no Return runs, so callers get Nothing.
+        ' otherwise WM2003. Any other major version gives "UnKnown".
         If (Environment.OSVersion.Version.Major = 3) Then
             If (Environment.OSVersion.Version.Build < 11171) Then
                 RetVal = "PPC2000"
@@ -230,6 +232,7 @@ ByVal fWinIni As Integer) As Integer
                 Return RetVal
             End If
         End If
+        Return RetVal
 
     End Function
     Public Function AppPath() As String
@@ -241,6 +244,7 @@ ByVal fWinIni As Integer) As Integer
 
     Public Sub Unzip(ByVal ZipFile As String, ByVal UnzipToFolder As String, ByVal Extract_File As String)
         Dim BinaryIn As New ICSharpCode.SharpZipLib.Zip.ZipFile(File.OpenRead(ZipFile))
+        Try
         ' GetEntry returns Nothing for a missing entry, and reading Size then throws.
         Dim FileToExtact As ICSharpCode.SharpZipLib.Zip.ZipEntry = BinaryIn.GetEntry(Extract_File)
         ' Seeding size with the entry length means a zero-length entry skips the loop and leaves
@@ -253,14 +257,21 @@ ByVal fWinIni As Integer) As Integer
         Dim binOut As New BinaryWriter(strmNewFile, System.Text.Encoding.ASCII)
         ' VB arrays include the upper bound, so this buffer holds 2049 bytes.
         Dim byFileData(2048) As Byte
+        Try
         While size > 0
             ' The loop ends when Read returns 0 at the end of the entry.
             size = FileData.Read(byFileData, 0, byFileData.Length)
             binOut.Write(byFileData, 0, size)
         End While
+        Finally
         FileData.Close()
         binOut.Close()
         strmNewFile.Close()
+        End Try
+        Finally
+            ' Closing the archive closes the file it reads from.
+            BinaryIn.Close()
+        End Try
     End Sub
 
 

@@ -31,10 +31,12 @@ Public Class main
         If InStr(OSType, "03SE") <> 0 Or InStr(OSType, "2000") <> 0 Then
             MsgBox("Sorry, this programs is only for Pocket PC 2002, and 2003.")
             Application.Exit()
+            Exit Sub
         End If
 
         Dim registryKey As OpenNETCF.Win32.RegistryKey = OpenNETCF.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\International")
         Dim OSLangCode As UInt32 = registryKey.GetValue("LCID")
+        registryKey.Close()
 
         'get system layout ---
 
@@ -48,6 +50,7 @@ Public Class main
         If Val(vCurrentLangCode.ToString) = 0 And Val(OSLangCode.ToString) <> 0 Then
             registryKey.SetValue("SysLang", OSLangCode)
         End If
+        registryKey.Close()
 
         ' The LCID becomes the hex language code used in the resource file name. For example, 1033
         ' gives "409", which is padded to "0409".
