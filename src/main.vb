@@ -47,14 +47,14 @@ Public Class main
         Dim vCurrentLangCode As UInt32 = registryKey.GetValue("SysLang")
         ' SysLang is written only when it is missing or zero and the OS LCID is known, so an
         ' existing setting is kept.
-        If Val(vCurrentLangCode.ToString) = 0 And Val(OSLangCode.ToString) <> 0 Then
+        If vCurrentLangCode = 0 And OSLangCode <> 0 Then
             registryKey.SetValue("SysLang", OSLangCode)
         End If
         registryKey.Close()
 
         ' The LCID becomes the hex language code used in the resource file name. For example, 1033
         ' gives "409", which is padded to "0409".
-        vLangCode = Hex(Convert.ToDouble(OSLangCode)).ToString
+        vLangCode = Hex(OSLangCode)
 
         ' Only 2- and 3-digit codes are padded, so a 1-digit code stays as it is.
         If Len(Trim(vLangCode)) = 3 Then vLangCode = "0" + vLangCode
