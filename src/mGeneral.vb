@@ -67,13 +67,10 @@ ByVal fWinIni As Integer) As Integer
     Public _filename As String
     Public Function fstrOEM()
         Dim sOEMInfo As String
-        Dim retval As Integer
-        Dim nullstr As String
         ' The 128 spaces give the call room to write into, and their length is passed as the
         ' buffer size; Trim then drops the terminator and leftover padding at both ends.
         sOEMInfo = Space$(128)
-        nullstr = ""
-        retval = SystemParametersInfo(SPI_GETOEMINFO, sOEMInfo.Length, sOEMInfo, 0)
+        SystemParametersInfo(SPI_GETOEMINFO, sOEMInfo.Length, sOEMInfo, 0)
         ' The module-level strOEM is set as well as the return value.
         strOEM = sOEMInfo.Trim(" "c, ChrW(0))
         fstrOEM = sOEMInfo.Trim(" "c, ChrW(0))
@@ -186,10 +183,7 @@ ByVal fWinIni As Integer) As Integer
 
     Public vDriveName As String
     Public Function DeviceName() As String
-        Dim strDeviceID As String
-
-        strDeviceID = DNS.GetHostName
-        Return strDeviceID
+        Return Dns.GetHostName
        
     End Function
 
@@ -281,10 +275,9 @@ ByVal fWinIni As Integer) As Integer
         ' False.
         Dim files() As String = Directory.GetFiles("\Windows\", Trim("msim*.192.dll"))
         For Each Path In files
-            Dim l As Long, Ok As Boolean
+            Dim l As Long
             l = InStr(Path, "192", CompareMethod.Text)
             If l <> 0 Then
-                Ok = True
                 Return True
             End If
 
