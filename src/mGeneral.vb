@@ -240,14 +240,14 @@ ByVal fWinIni As Integer) As Integer
         Dim BinaryIn As New ICSharpCode.SharpZipLib.Zip.ZipFile(File.OpenRead(ZipFile))
         Try
         ' GetEntry returns Nothing for a missing entry, and reading Size then throws.
-        Dim FileToExtact As ICSharpCode.SharpZipLib.Zip.ZipEntry = BinaryIn.GetEntry(Extract_File)
+        Dim FileToExtract As ICSharpCode.SharpZipLib.Zip.ZipEntry = BinaryIn.GetEntry(Extract_File)
         ' Seeding size with the entry length means a zero-length entry skips the loop and leaves
         ' an empty file.
-        Dim size As Integer = FileToExtact.Size
-        Dim FileData As System.IO.Stream = BinaryIn.GetInputStream(FileToExtact)
+        Dim size As Integer = FileToExtract.Size
+        Dim FileData As System.IO.Stream = BinaryIn.GetInputStream(FileToExtract)
         ' Only the file name is kept, so folders stored in the archive are dropped;
         ' FileMode.Create overwrites an existing file.
-        Dim strmNewFile As New System.IO.FileStream(System.IO.Path.Combine(UnzipToFolder, System.IO.Path.GetFileName(FileToExtact.Name)), FileMode.Create)
+        Dim strmNewFile As New System.IO.FileStream(System.IO.Path.Combine(UnzipToFolder, System.IO.Path.GetFileName(FileToExtract.Name)), FileMode.Create)
         Dim binOut As New BinaryWriter(strmNewFile, System.Text.Encoding.ASCII)
         ' VB arrays include the upper bound, so this buffer holds 2049 bytes.
         Dim byFileData(2048) As Byte
